@@ -41,8 +41,17 @@ Partial Public Class Form1
     ''' One value per slot 0..9. Each value also indexes NomeColor, so every value must lie within
     ''' NomeColor's bounds.
     ''' </summary>
-    Private NumList() As Integer
-    Private NomeColor() As String
+    Private NumList(9) As Integer
+    Private NomeColor() As String = {"White", "Red", "LightGreen", "Magenta", _
+                                    "Yellow", "DarkGreen", "Black", "Maroon", _
+                                    "Blue", "Orange"}
+    Private ColorIta() As String = {"bianco", "rosso", "verde chiaro", "rosa", _
+                                    "giallo", "verde scuro", "nero", "marrone", _
+                                    "blu", "arancione"}
+    Private facile, maggiore, minore, uguale As Boolean
+    Private puntiGioc, punteggio, NumSX, NumDX, precedente, scarto, LocalNum As Integer
+    Private crit(3) As Boolean
+    Private frase, lastfrase As String
     ''' <summary>
     ''' Slots in target place after the last swap; the row is finished only when all 10 match.
     ''' </summary>
@@ -117,7 +126,7 @@ Partial Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        TabControl1.Width = Me.Width \ 15 * 13
+        TabControl1.Width = (Me.Width \ 15) * 13
         ' The new game is set up before Merlin is loaded, so this step must not depend on Merlino.
         NuovaPartita()
 

@@ -68,3 +68,25 @@ Public Class VertReg
 
     End Sub
 End Class
+
+
+Public Class C_Shape
+
+    Public Pos As Integer
+    Public Taguer As Integer
+    Private m_BrushSize As Rectangle
+    Private myGraphics As Graphics
+
+    Sub daiShape(ByVal MyCanv As System.Windows.Forms.PictureBox, ByVal s_pos As Integer, ByVal s_tag As Integer, ByVal color1 As Color, ByVal color2 As Color)
+        Dim altezza, larghe As Integer
+        ' Rod s_pos of ten, s_tag tenths of the canvas high, standing on the bottom edge.
+        larghe = MyCanv.Width / 10
+        altezza = MyCanv.Height / 10 * s_tag
+        m_BrushSize = New Rectangle(MyCanv.Width / 10 * s_pos, MyCanv.Height - altezza, larghe, altezza)
+        myGraphics = MyCanv.CreateGraphics
+
+        myGraphics.FillRectangle(New SolidBrush(color1), m_BrushSize)
+        myGraphics.DrawRectangle(New Pen(color2), m_BrushSize)
+        myGraphics.Dispose()
+    End Sub
+End Class
