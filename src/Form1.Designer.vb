@@ -308,14 +308,14 @@ Partial Public Class Form1
         '
         Me.PicSX.BackColor = System.Drawing.Color.Silver
         Me.PicSX.Location = New System.Drawing.Point(40, 20)
-        Me.PicSX.Size = New System.Drawing.Size(30, 310)
+        Me.PicSX.Size = New System.Drawing.Size(30, 400)
         Me.PicSX.Name = "PicSX"
         '
         'PicDX
         '
         Me.PicDX.BackColor = System.Drawing.Color.Silver
         Me.PicDX.Location = New System.Drawing.Point(160, 20)
-        Me.PicDX.Size = New System.Drawing.Size(30, 310)
+        Me.PicDX.Size = New System.Drawing.Size(30, 400)
         Me.PicDX.Name = "PicDX"
         '
         'Label7
@@ -383,7 +383,7 @@ Partial Public Class Form1
         '
         Me.Pic.BackColor = System.Drawing.Color.Silver
         Me.Pic.Location = New System.Drawing.Point(40, 20)
-        Me.Pic.Size = New System.Drawing.Size(30, 310)
+        Me.Pic.Size = New System.Drawing.Size(30, 400)
         Me.Pic.Name = "Pic"
         '
         'Panel1
@@ -467,21 +467,21 @@ Partial Public Class Form1
         '
         Me.PictSX.BackColor = System.Drawing.Color.Silver
         Me.PictSX.Location = New System.Drawing.Point(40, 20)
-        Me.PictSX.Size = New System.Drawing.Size(30, 310)
+        Me.PictSX.Size = New System.Drawing.Size(30, 400)
         Me.PictSX.Name = "PictSX"
         '
         'PicCenter
         '
         Me.PicCenter.BackColor = System.Drawing.Color.Silver
         Me.PicCenter.Location = New System.Drawing.Point(110, 20)
-        Me.PicCenter.Size = New System.Drawing.Size(30, 310)
+        Me.PicCenter.Size = New System.Drawing.Size(30, 400)
         Me.PicCenter.Name = "PicCenter"
         '
         'PictDX
         '
         Me.PictDX.BackColor = System.Drawing.Color.Silver
         Me.PictDX.Location = New System.Drawing.Point(180, 20)
-        Me.PictDX.Size = New System.Drawing.Size(30, 310)
+        Me.PictDX.Size = New System.Drawing.Size(30, 400)
         Me.PictDX.Name = "PictDX"
         '
         'Button4
