@@ -15,13 +15,13 @@ Partial Public Class Form2
     Dim c As Integer
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim img_path As String = ".\images\mucchio.png"
+        Dim img_path As String = "./images/mucchio.png"
         Dim img As New Bitmap(img_path)
 
         'Creo una finestra dove disegnare
         Dim g As Graphics
 
-        Dim img2_path As String = ".\images\mucchio.png"
+        Dim img2_path As String = "./images/mucchio.png"
         Dim img2 As New Bitmap(img2_path)
 
         'altezza palloncino
@@ -38,7 +38,7 @@ Partial Public Class Form2
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
-        Dim BackImage As Image = Image.FromFile(".\images\sfondo.bmp")
+        Dim BackImage As Image = Image.FromFile("./images/sfondo.bmp")
 
 
     End Sub

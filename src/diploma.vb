@@ -164,7 +164,7 @@ Public Class diploma
 
         ' The path is relative to the current directory; FromFile throws if the image is
         ' missing.
-        e.Graphics.DrawImage(System.Drawing.Image.FromFile(".\images\Merlin2.jpg"), New Rectangle(820, 120, 210, 270))
+        e.Graphics.DrawImage(System.Drawing.Image.FromFile("./images/Merlin2.jpg"), New Rectangle(820, 120, 210, 270))
 
         Dim P As New Pen(Color.Black)
         For I As Integer = 0 To 9
@@ -295,7 +295,7 @@ Public Class diploma
     ''' ID 30 matches the tag queued last in Intro; it is the only bookmark that leads to
     ''' Conclusione.
     ''' </summary>
-    Private Sub Agent1_Bookmark(ByVal BookmarkID As Integer)
+    Private Sub Agent1_Bookmark(ByVal BookmarkID As Integer) Handles Agent1.Bookmark
         Select Case BookmarkID
             Case 30
                 Conclusione()

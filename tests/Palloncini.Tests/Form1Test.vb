@@ -87,16 +87,12 @@ Public Class Form1Test
         Presentati("Mario", "7")
         Scheda(3)
         Assert.Contains("il colore del regolo che sta in mezzo", Detto())
-        f.Button2.PerformClick()
-        Dim num As Integer = CInt(Campo("num"))
-        CType(f.TabPage4.Controls("Button" & (num + 4)), Button).PerformClick()
+        InMezzo(False)
         Assert.Contains("Non hai selezionato il colore giusto", Detto())
         For giro As Integer = 1 To 11
             Assert.False(done(3))
-            f.Button2.PerformClick()
-            num = CInt(Campo("num"))
-            Assert.InRange(num, 0, 7)
-            CType(f.TabPage4.Controls("Button" & (num + 5)), Button).PerformClick()
+            InMezzo(True)
+            Assert.InRange(CInt(Campo("num")), 0, 7)
         Next
         Assert.True(done(3))
         Assert.Contains("con la prima prova non siamo a posto", Detto())
@@ -140,12 +136,13 @@ Public Class Form1Test
 
     <Fact>
     Public Sub IlMenuRicominciaEApreLAlbo()
+        IO.File.Delete("albo")
         Presentati("Mario", "7")
         done(0) = True
         f.MenuItem2.PerformClick()
         Assert.False(done(0))
         Assert.True(f.Panel3.Visible)
         f.MenuItem8.PerformClick()
-        Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(x) TypeOf x Is albo)
+        Assert.Empty(Application.OpenForms.OfType(Of albo)().Single().ListBox1.Items)
     End Sub
 End Class

@@ -18,7 +18,9 @@ Public MustInherit Class Gioco
         f.Show()
     End Sub
 
+    ' Lets pending Agent events arrive before the forms go.
     Public Sub Dispose() Implements IDisposable.Dispose
+        Attendi(100)
         For Each altro As Form In Application.OpenForms.Cast(Of Form).ToArray()
             altro.Dispose()
         Next
@@ -43,6 +45,13 @@ Public MustInherit Class Gioco
     Protected Sub Scheda(ByVal indice As Integer)
         f.TabControl1.SelectedIndex = indice
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.TabControl1, {EventArgs.Empty})
+    End Sub
+
+    ' One round of the rod in the middle: draws a pair, then picks the right colour or a wrong one.
+    Protected Sub InMezzo(ByVal giusto As Boolean)
+        f.Button2.PerformClick()
+        Dim num As Integer = CInt(Campo("num"))
+        CType(f.TabPage4.Controls("Button" & (num + If(giusto, 5, 4))), Button).PerformClick()
     End Sub
 
     Protected Sub Attendi(ByVal ms As Integer)
