@@ -253,6 +253,7 @@ Public Class diploma
     Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
 
         Dim ppd As New PrintPreviewDialog
+        Dim controller As PrintController = pdoc.PrintController
 
         Try
 
@@ -270,6 +271,7 @@ Public Class diploma
                MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
+        pdoc.PrintController = controller
     End Sub
 
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click

@@ -42,10 +42,13 @@ Public Class DiplomaTest
                      Application.OpenForms.OfType(Of albo)().Single().ListBox1.Items.Cast(Of String)())
     End Sub
 
+    Private Function Documento(ByVal d As diploma) As PrintDocument
+        Return CType(GetType(diploma).GetProperty("pdoc", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), PrintDocument)
+    End Function
+
     <Fact>
     Public Sub LAnteprimaDisegnaLaPaginaDelDiploma()
-        Dim d As diploma = ApriDiploma()
-        Dim pdoc As PrintDocument = CType(GetType(diploma).GetProperty("pdoc", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), PrintDocument)
+        Dim pdoc As PrintDocument = Documento(ApriDiploma())
         Dim anteprima As New PreviewPrintController
         pdoc.PrintController = anteprima
         pdoc.Print()
@@ -53,6 +56,19 @@ Public Class DiplomaTest
         Assert.Equal(Color.Red.ToArgb(), pagina.GetPixel(110, 270).ToArgb())
         Assert.Equal(Color.Orange.ToArgb(), pagina.GetPixel(270, 90).ToArgb())
         Assert.Contains(Enumerable.Range(0, pagina.Width), Function(x) pagina.GetPixel(x, 363).ToArgb() = Color.Aqua.ToArgb())
+    End Sub
+
+    ' Stampa after the preview must reach the printer, not the preview again.
+    <Fact>
+    Public Sub DopoLAnteprimaLaStampaVaAllaStampante()
+        Dim d As diploma = ApriDiploma()
+        Dim stampa As PrintController = Documento(d).PrintController
+        Dim chiudi As New Timer With {.Interval = 500}
+        AddHandler chiudi.Tick, Sub() Application.OpenForms.OfType(Of PrintPreviewDialog)().ToList().ForEach(Sub(p) p.Close())
+        chiudi.Start()
+        d.MenuItem2.PerformClick()
+        chiudi.Stop()
+        Assert.Same(stampa, Documento(d).PrintController)
     End Sub
 
     <Fact>
