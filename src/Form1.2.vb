@@ -20,16 +20,16 @@ Partial Public Class Form1
         Select Case TabControl1.SelectedIndex
             Case 0
                 If crescente = vero Then
-                    ' Redraws the solved row: position m gets length m+1, filled with its colour
-                    ' instead of the grey outline.
+                    ' Redraws the solved row: position m (9 - m when descending) gets length m+1,
+                    ' filled with its colour instead of the grey outline.
                     For m = 0 To 9
                         s = New C_Shape
                         s.daiShape(PicReg, m, m + 1, Color.FromName(NomeColor(NumList(m))), Color.FromName(NomeColor(NumList(m))))
                     Next
                 Else
-                    For m = 9 To 0
+                    For m = 9 To 0 Step -1
                         ss = New C_Shape
-                        ss.daiShape(PicReg, m, m + 1, Color.FromName(NomeColor(NumList(9 - m))), Color.FromName(NomeColor(NumList(9 - m))))
+                        ss.daiShape(PicReg, 9 - m, m + 1, Color.FromName(NomeColor(NumList(9 - m))), Color.FromName(NomeColor(NumList(9 - m))))
                     Next
                 End If
                 ' L_done counts completed orderings. The first only awards points; the second sets
@@ -135,7 +135,7 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        If TextNome.Text = "" Then
+        If TextNome.Text.Trim = "" Then
             Merlino.Speak("Mi vuoi dire gentilemente come ti chiami")
             Exit Sub
         End If
@@ -220,6 +220,7 @@ Partial Public Class Form1
                 Randomize()
                 g = PicReg.CreateGraphics
                 g.Clear(Color.Silver)
+                g.Dispose()
                 For l = 0 To 9
                     ok(l) = False
                 Next
@@ -283,10 +284,13 @@ Partial Public Class Form1
         Randomize()
         g1 = PictSX.CreateGraphics
         g1.Clear(Color.Silver)
+        g1.Dispose()
         g2 = PictDX.CreateGraphics
         g2.Clear(Color.Silver)
+        g2.Dispose()
         g3 = PicCenter.CreateGraphics
         g3.Clear(Color.Silver)
+        g3.Dispose()
 
         s = New VertReg
         s1 = New VertReg
@@ -314,6 +318,7 @@ Partial Public Class Form1
         Randomize()
         g = Pic.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
 
         ' precedente is shared with DaiNuovoTer, so only an immediate repeat within the same draw
         ' sequence is avoided.
@@ -356,8 +361,10 @@ Partial Public Class Form1
         uguale = False
         g1 = PicSX.CreateGraphics
         g1.Clear(Color.Silver)
+        g1.Dispose()
         g2 = PicDX.CreateGraphics
         g2.Clear(Color.Silver)
+        g2.Dispose()
 
         NumSX = Rnd() * 9
         NumDX = Rnd() * 9
@@ -433,10 +440,10 @@ Partial Public Class Form1
                    + " the desired directory." _
                    + ControlChars.NewLine + ControlChars.NewLine + _
                    "Exception: " + ex.Message)
+            Exit Sub
         Finally
             If infile IsNot Nothing Then infile.Close()
         End Try
-        ' If the file could not be read, s is empty at this point.
         st = s.Split("£")
         For qua = 0 To 9
             vv(qua) = False
@@ -582,7 +589,9 @@ Partial Public Class Form1
         Label7.Text = ">"
         If maggiore = vero Then
             punteggio += 1
-            puntiGioc += 1
+            puntiGioc = 1
+        Else
+            puntiGioc = 0
         End If
 
     End Sub
@@ -592,7 +601,9 @@ Partial Public Class Form1
         Label7.Text = "="
         If uguale = vero Then
             punteggio += 1
-            puntiGioc += 1
+            puntiGioc = 1
+        Else
+            puntiGioc = 0
         End If
 
     End Sub
@@ -602,7 +613,9 @@ Partial Public Class Form1
         Label7.Text = "<"
         If minore = vero Then
             punteggio += 1
-            puntiGioc += 1
+            puntiGioc = 1
+        Else
+            puntiGioc = 0
         End If
 
     End Sub
@@ -672,6 +685,7 @@ Partial Public Class Form1
         MerlinResponse()
         g3 = PicCenter.CreateGraphics
         g3.Clear(Color.Silver)
+        g3.Dispose()
         s3 = New VertReg
         s3.daiShape(PicCenter, LocalNum, Color.FromName(NomeColor(LocalNum)), Color.LightGray)
     End Sub
@@ -683,6 +697,7 @@ Partial Public Class Form1
         MerlinResponse()
         g3 = PicCenter.CreateGraphics
         g3.Clear(Color.Silver)
+        g3.Dispose()
         s3 = New VertReg
         s3.daiShape(PicCenter, LocalNum, Color.FromName(NomeColor(LocalNum)), Color.LightGray)
     End Sub
@@ -694,6 +709,7 @@ Partial Public Class Form1
         MerlinResponse()
         g3 = PicCenter.CreateGraphics
         g3.Clear(Color.Silver)
+        g3.Dispose()
         s3 = New VertReg
         s3.daiShape(PicCenter, LocalNum, Color.FromName(NomeColor(LocalNum)), Color.LightGray)
     End Sub
@@ -705,6 +721,7 @@ Partial Public Class Form1
         MerlinResponse()
         g3 = PicCenter.CreateGraphics
         g3.Clear(Color.Silver)
+        g3.Dispose()
         s3 = New VertReg
         s3.daiShape(PicCenter, LocalNum, Color.FromName(NomeColor(LocalNum)), Color.LightGray)
     End Sub
@@ -716,6 +733,7 @@ Partial Public Class Form1
         MerlinResponse()
         g3 = PicCenter.CreateGraphics
         g3.Clear(Color.Silver)
+        g3.Dispose()
         s3 = New VertReg
         s3.daiShape(PicCenter, LocalNum, Color.FromName(NomeColor(LocalNum)), Color.LightGray)
     End Sub
@@ -727,6 +745,7 @@ Partial Public Class Form1
         MerlinResponse()
         g3 = PicCenter.CreateGraphics
         g3.Clear(Color.Silver)
+        g3.Dispose()
         s3 = New VertReg
         s3.daiShape(PicCenter, LocalNum, Color.FromName(NomeColor(LocalNum)), Color.LightGray)
     End Sub
@@ -738,6 +757,7 @@ Partial Public Class Form1
         MerlinResponse()
         g3 = PicCenter.CreateGraphics
         g3.Clear(Color.Silver)
+        g3.Dispose()
         s3 = New VertReg
         s3.daiShape(PicCenter, LocalNum, Color.FromName(NomeColor(LocalNum)), Color.LightGray)
     End Sub
@@ -749,6 +769,7 @@ Partial Public Class Form1
         MerlinResponse()
         g3 = PicCenter.CreateGraphics
         g3.Clear(Color.Silver)
+        g3.Dispose()
         s3 = New VertReg
         s3.daiShape(PicCenter, LocalNum, Color.FromName(NomeColor(LocalNum)), Color.LightGray)
     End Sub
@@ -760,6 +781,7 @@ Partial Public Class Form1
         MerlinResponse()
         g3 = PicCenter.CreateGraphics
         g3.Clear(Color.Silver)
+        g3.Dispose()
         s3 = New VertReg
         s3.daiShape(PicCenter, LocalNum, Color.FromName(NomeColor(LocalNum)), Color.LightGray)
     End Sub
@@ -771,6 +793,7 @@ Partial Public Class Form1
         MerlinResponse()
         g3 = PicCenter.CreateGraphics
         g3.Clear(Color.Silver)
+        g3.Dispose()
         s3 = New VertReg
         s3.daiShape(PicCenter, LocalNum, Color.FromName(NomeColor(LocalNum)), Color.LightGray)
     End Sub

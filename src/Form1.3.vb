@@ -162,6 +162,8 @@ Partial Public Class Form1
         ' Each point raises the image by one tenth of the box. With a height of 200 and a score of
         ' 3 it is drawn at y = 140, and a score of 10 puts it at the top.
         g.DrawImage(img, 1, spac * (10 - LocalPunt))
+        g.Dispose()
+        img.Dispose()
 
     End Sub
 

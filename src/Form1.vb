@@ -304,6 +304,7 @@ Partial Public Class Form1
         g = PicReg.CreateGraphics
         ' The strip is cleared first so the new order is not drawn over the old shapes.
         g.Clear(Color.Silver)
+        g.Dispose()
         ' Reset here because cont is a field; left over from the last move, it would end the game
         ' early.
         cont = 0
@@ -353,6 +354,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -394,6 +396,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -434,6 +437,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -474,6 +478,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -514,6 +519,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -555,6 +561,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -595,6 +602,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -635,6 +643,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -675,6 +684,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -715,6 +725,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -755,6 +766,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -795,6 +807,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -835,6 +848,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -875,6 +889,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -915,6 +930,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -955,6 +971,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape
@@ -995,6 +1012,7 @@ Partial Public Class Form1
 
         g = PicReg.CreateGraphics
         g.Clear(Color.Silver)
+        g.Dispose()
         cont = 0
         For A = 0 To 9
             objShape = New C_Shape

@@ -33,6 +33,9 @@ Partial Public Class Form2
         ' copy visible.
         c = c + 1
         g.DrawImage(img, 1, spac * c)
+        g.Dispose()
+        img.Dispose()
+        img2.Dispose()
     End Sub
 
 

@@ -35,6 +35,7 @@ Public Class Regolo
         myGraphics.DrawRectangle(m_Pen, m_BrushSize)
 
         myGraphics.Dispose()
+        b.Dispose()
 
     End Sub
 
@@ -64,6 +65,7 @@ Public Class VertReg
 
         myGraphics.FillRectangle(m_Brush, m_BrushSize)
         myGraphics.Dispose()
+        Myhatch.Dispose()
 
 
     End Sub
@@ -85,8 +87,10 @@ Public Class C_Shape
         m_BrushSize = New Rectangle(MyCanv.Width / 10 * s_pos, MyCanv.Height - altezza, larghe, altezza)
         myGraphics = MyCanv.CreateGraphics
 
-        myGraphics.FillRectangle(New SolidBrush(color1), m_BrushSize)
-        myGraphics.DrawRectangle(New Pen(color2), m_BrushSize)
+        Using b As New SolidBrush(color1), p As New Pen(color2)
+            myGraphics.FillRectangle(b, m_BrushSize)
+            myGraphics.DrawRectangle(p, m_BrushSize)
+        End Using
         myGraphics.Dispose()
     End Sub
 End Class

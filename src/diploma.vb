@@ -75,8 +75,6 @@ Public Class diploma
             .LanguageID = &H410S
             .Balloon.FontName = "Arial"
             .Balloon.FontSize = 10
-            ' Intro uses Peedy too, so Peedy must be loaded before this call.
-            Intro()
         End With
 
         'definisco Peedy
@@ -85,6 +83,8 @@ Public Class diploma
             .Balloon.FontName = "Arial"
             .Balloon.FontSize = 10
         End With
+        ' Intro uses Peedy too, so Peedy must be loaded before this call.
+        Intro()
     End Sub
 
     Private Sub MerlinCenter()
@@ -180,7 +180,9 @@ Public Class diploma
             ' Riempie ed evidenzia il contorno del rettangolo.
             e.Graphics.FillRectangle(B, Rect)
             e.Graphics.DrawRectangle(P, Rect)
+            SolidBrush.Dispose()
         Next
+        P.Dispose()
         '' '' '' '' ''utilizzo una tecnica particolare ad incresparla: v. costrutto For...Next
         Dim NomeFont As Font
         Dim Colore1 As Brush
@@ -227,6 +229,8 @@ Public Class diploma
             e.Graphics.DrawString(NomeStringa, NomeFont, Colore1, StringX - I, StringY + I)
         Next I
         e.Graphics.DrawString(NomeStringa, NomeFont, Colore2, StringX, StringY)
+        NomeFont.Dispose()
+        g.Dispose()
         ' The diploma always prints on one page.
         e.HasMorePages = False
 
@@ -348,6 +352,7 @@ Public Class diploma
             g.DrawString(NomeStringa, NomeFont, Colore1, StringX - i, StringY + i)
         Next i
         g.DrawString(NomeStringa, NomeFont, Colore2, StringX, StringY)
+        g.Dispose()
     End Sub
 
 

@@ -65,4 +65,29 @@ Public Class ConfrontoTest
         f.Button3.PerformClick()
         Assert.Contains("Hai commesso " & (1 + crit.Count(Function(c) Not c)) & " errori", Detto())
     End Sub
+
+    ' Without its statements file the round shows the error in a box and goes on.
+    <Fact>
+    Public Sub SenzaLeFrasiIlGiroAvvisaEProsegue()
+        Presentati("Mario", "7")
+        Scheda(1)
+        Dim avvisi As Integer = 0
+        Dim chiudi As New Timer With {.Interval = 300}
+        AddHandler chiudi.Tick, Sub()
+                                    For Each avviso As Form In Application.OpenForms.Cast(Of Form)().Where(Function(m) m IsNot f).ToArray()
+                                        avvisi += 1
+                                        avviso.Close()
+                                    Next
+                                End Sub
+        Directory.Move("Liv_1", "Liv_1.via")
+        Try
+            chiudi.Start()
+            f.Button2.PerformClick()
+        Finally
+            chiudi.Stop()
+            Directory.Move("Liv_1.via", "Liv_1")
+        End Try
+        Assert.Equal(1, avvisi)
+        Assert.True(f.Button3.Enabled)
+    End Sub
 End Class

@@ -15,6 +15,7 @@ Public Class Form1Test
         f.Button1.PerformClick()
         Assert.Contains("Non ho capito se sei maschio o femmina", Detto())
         f.RadioButton2.Checked = True
+        f.TextNome.Text = "   "
         f.Button1.PerformClick()
         Assert.Contains("Mi vuoi dire gentilemente come ti chiami", Detto())
         Assert.True(f.Panel3.Visible)
@@ -58,6 +59,10 @@ Public Class Form1Test
         Ordina()
         Assert.Contains("Ottimo lavoro, Mario!", Detto())
         Assert.True(done(0))
+        ' The solved row is drawn again, each rod outlined in its own colour: slot 1 holds the blue one.
+        Dim righe As New Bitmap(f.PicReg.Width, f.PicReg.Height)
+        Graphics.FromImage(righe).CopyFromScreen(f.PicReg.PointToScreen(Point.Empty), Point.Empty, righe.Size)
+        Assert.Equal(Color.Blue.ToArgb(), righe.GetPixel(f.PicReg.Width \ 10 + 5, f.PicReg.Height - CInt(f.PicReg.Height / 10 * 9)).ToArgb())
     End Sub
 
     <Fact>
