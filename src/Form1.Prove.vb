@@ -8,12 +8,10 @@ Partial Public Class Form1
 
     Private Sub MerlinResponse()
         Dim t, ora, min As String
-        Dim k, l, m As Integer
+        Dim m As Integer
         Dim s As C_Shape
         Dim ss As C_Shape
-        Dim p() As String
         Const vero As Boolean = True
-        Dim index As Integer
 
 
 
@@ -190,10 +188,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim ok(9), flag As Boolean
-        Dim l, v, b As Integer
+        Dim ok(9) As Boolean
+        Dim l, v As Integer
         Dim g As Graphics
-        Dim t() As String
         Dim s As C_Shape
         Select Case TabControl1.SelectedIndex
             Case 0
@@ -274,10 +271,7 @@ Partial Public Class Form1
     Private Sub DaiNuovoTer()
 
         Dim s, s1 As VertReg
-        Dim s2 As VertReg
         Dim g1, g2, g3 As Graphics
-        Dim l As Integer
-        Dim flag As Boolean
 
         Merlino.StopAll()
 
@@ -310,7 +304,6 @@ Partial Public Class Form1
     Private Sub DaiNuovoBis()
         Dim s As VertReg
         Dim g As Graphics
-        Dim l As Integer
 
 
         Merlino.StopAll()
@@ -341,10 +334,8 @@ Partial Public Class Form1
 
 
     Private Sub DaiNuovo()
-        Dim flag As Boolean
         Dim s1, s2 As VertReg
         Dim g1, g2 As Graphics
-        Dim ok(3) As String
 
         Randomize()
         ' Resets the per-round score and all relation flags so nothing from the previous pair
@@ -489,7 +480,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
-        Dim flag As Boolean
         Const vero As Boolean = True
         ' Coin images mirror the done flags on every tick. Setting a flag anywhere is enough to
         ' show its coin.
@@ -516,7 +506,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub DaiPunteggio()
-        Dim f As Boolean
         Dim risp(3) As Boolean
         Dim pic As Integer
         Const vero As Boolean = True
