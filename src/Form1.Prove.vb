@@ -11,13 +11,12 @@ Partial Public Class Form1
         Dim m As Integer
         Dim s As C_Shape
         Dim ss As C_Shape
-        Const vero As Boolean = True
 
 
 
         Select Case TabControl1.SelectedIndex
             Case 0
-                If crescente = vero Then
+                If crescente = True Then
                     ' Redraws the solved row: position m (9 - m when descending) gets length m+1,
                     ' filled with its colour instead of the grey outline.
                     For m = 0 To 9
@@ -125,7 +124,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Const vero As Boolean = True
         Merlino.StopAll()
         Merlino.Play("RestPose")
         If RadioButton1.Checked = False And RadioButton2.Checked = False Then
@@ -146,11 +144,11 @@ Partial Public Class Form1
             Cognome = Cognome.Substring(0, 1).ToUpper + Cognome.Substring(1, Cognome.Length - 1).ToLower
         End If
 
-        If RadioButton1.Checked = vero Then
+        If RadioButton1.Checked = True Then
             Maschio = True
             Merlino.Speak("avevo uno zio che si chiamava " + Nome)
             Merlino.Speak("anche lui mago di professione")
-        ElseIf RadioButton2.Checked = vero Then
+        ElseIf RadioButton2.Checked = True Then
             Maschio = False
             Merlino.Speak("avevo una zia che si chiamava " + Nome + "|mia nonna si chiamava " + Nome)
             Merlino.Speak("era una brava cuoca; ricordo ancora le sue torte di mirtilli ...|era una brava sarta, mi ha cucito questo vestito")
@@ -480,25 +478,24 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
-        Const vero As Boolean = True
         ' Coin images mirror the done flags on every tick. Setting a flag anywhere is enough to
         ' show its coin.
-        If done(0) = vero Then
+        If done(0) = True Then
             Amp0.Visible = True
         Else
             Amp0.Visible = False
         End If
-        If done(1) = vero Then
+        If done(1) = True Then
             Amp1.Visible = True
         Else
             Amp1.Visible = False
         End If
-        If done(2) = vero Then
+        If done(2) = True Then
             Amp2.Visible = True
         Else
             Amp2.Visible = False
         End If
-        If done(3) = vero Then
+        If done(3) = True Then
             Amp3.Visible = True
         Else
             Amp3.Visible = False
@@ -508,60 +505,59 @@ Partial Public Class Form1
     Private Sub DaiPunteggio()
         Dim risp(3) As Boolean
         Dim pic As Integer
-        Const vero As Boolean = True
         For pic = 0 To 3
             risp(pic) = False
         Next
         ' A checkbox scores when its checked state matches crit, so leaving a false statement
         ' unchecked also counts. Four statements plus the relation button give the five points
         ' that MerlinResponse counts errors against.
-        If Me.crit(0) = vero Then
-            If CheckBox1.Checked = vero Then
-                risp(0) = vero
+        If Me.crit(0) = True Then
+            If CheckBox1.Checked = True Then
+                risp(0) = True
                 puntiGioc += 1
             End If
         Else
             If CheckBox1.Checked = False Then
-                risp(0) = vero
+                risp(0) = True
                 puntiGioc += 1
             End If
         End If
-        If Me.crit(1) = vero Then
-            If CheckBox2.Checked = vero Then
-                risp(1) = vero
+        If Me.crit(1) = True Then
+            If CheckBox2.Checked = True Then
+                risp(1) = True
                 puntiGioc += 1
             End If
         Else
             If CheckBox2.Checked = False Then
-                risp(1) = vero
+                risp(1) = True
                 puntiGioc += 1
             End If
         End If
-        If Me.crit(2) = vero Then
-            If CheckBox3.Checked = vero Then
-                risp(2) = vero
+        If Me.crit(2) = True Then
+            If CheckBox3.Checked = True Then
+                risp(2) = True
                 puntiGioc += 1
             End If
         Else
             If CheckBox3.Checked = False Then
-                risp(2) = vero
+                risp(2) = True
                 puntiGioc += 1
             End If
         End If
-        If Me.crit(3) = vero Then
-            If CheckBox4.Checked = vero Then
-                risp(3) = vero
+        If Me.crit(3) = True Then
+            If CheckBox4.Checked = True Then
+                risp(3) = True
                 puntiGioc += 1
             End If
         Else
             If CheckBox4.Checked = False Then
-                risp(3) = vero
+                risp(3) = True
                 puntiGioc += 1
             End If
         End If
         ' LocalPunt grows only when all four statements match. Together with the reset on each tab
         ' change, this means ten fully correct rounds in one visit earn the coin.
-        If risp(0) = vero AndAlso risp(1) = vero AndAlso risp(2) = vero AndAlso risp(3) = vero Then
+        If risp(0) = True AndAlso risp(1) = True AndAlso risp(2) = True AndAlso risp(3) = True Then
             LocalPunt += 1
         End If
         ' The response depends on the current tab; this call runs the tab 1 branch.
@@ -574,9 +570,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Bmg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bmg.Click
-        Const vero As Boolean = True
         Label7.Text = ">"
-        If maggiore = vero Then
+        If maggiore = True Then
             punteggio += 1
             puntiGioc = 1
         Else
@@ -586,9 +581,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Bug_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bug.Click
-        Const vero As Boolean = True
         Label7.Text = "="
-        If uguale = vero Then
+        If uguale = True Then
             punteggio += 1
             puntiGioc = 1
         Else
@@ -598,9 +592,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Bmn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bmn.Click
-        Const vero As Boolean = True
         Label7.Text = "<"
-        If minore = vero Then
+        If minore = True Then
             punteggio += 1
             puntiGioc = 1
         Else
