@@ -287,8 +287,6 @@ Partial Public Class Form1
     ''' pair.
     ''' </summary>
     Private Sub D1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -315,15 +313,14 @@ Partial Public Class Form1
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
             objShape.Taguer = NumList(A)
-            ' Case increase is True, so that branch runs when crescente is True. Descending needs
-            ' position + value = 9 (slot 0 holds 9, slot 9 holds 0). Ascending needs position =
-            ' value (slot 3 holds 3).
+            ' Descending needs position + value = 9 (slot 0 holds 9, slot 9 holds 0). Ascending
+            ' needs position = value (slot 3 holds 3).
             Select Case crescente
                 Case False
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
@@ -331,16 +328,12 @@ Partial Public Class Form1
         Next
         ' At most one count per slot, so cont can only reach 10 when every slot is in place.
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
 
     ''' <summary>
     ''' Swaps slots 0 and 1, the same pair as D1, then redraws and rechecks the row.
     ''' </summary>
     Private Sub S2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S2.Click
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -366,23 +359,19 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
 
     ''' <summary>
     ''' Swaps slots 1 and 2, then redraws and rechecks. S3 swaps the same pair.
     ''' </summary>
     Private Sub D2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -408,22 +397,18 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
     ''' <summary>
     ''' Swaps slots 1 and 2, the same pair as D2, then redraws and rechecks.
     ''' </summary>
     Private Sub S3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S3.Click
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -449,22 +434,18 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
     ''' <summary>
     ''' Swaps slots 2 and 3, then redraws and rechecks. S4 swaps the same pair.
     ''' </summary>
     Private Sub D3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -490,22 +471,18 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
     ''' <summary>
     ''' Swaps slots 2 and 3, the same pair as D3, then redraws and rechecks.
     ''' </summary>
     Private Sub S4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S4.Click
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -531,23 +508,19 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
 
     ''' <summary>
     ''' Swaps slots 3 and 4, then redraws and rechecks. S5 swaps the same pair.
     ''' </summary>
     Private Sub D4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -573,22 +546,18 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
     ''' <summary>
     ''' Swaps slots 3 and 4, the same pair as D4, then redraws and rechecks.
     ''' </summary>
     Private Sub S5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S5.Click
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -614,22 +583,18 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
     ''' <summary>
     ''' Swaps slots 4 and 5, then redraws and rechecks. S6 swaps the same pair.
     ''' </summary>
     Private Sub D5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -655,22 +620,18 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
     ''' <summary>
     ''' Swaps slots 4 and 5, the same pair as D5, then redraws and rechecks.
     ''' </summary>
     Private Sub S6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S6.Click
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -696,22 +657,18 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
     ''' <summary>
     ''' Swaps slots 5 and 6, then redraws and rechecks. S7 swaps the same pair.
     ''' </summary>
     Private Sub D6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -737,22 +694,18 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
     ''' <summary>
     ''' Swaps slots 5 and 6, the same pair as D6, then redraws and rechecks.
     ''' </summary>
     Private Sub S7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S7.Click
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -778,22 +731,18 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
     ''' <summary>
     ''' Swaps slots 6 and 7, then redraws and rechecks. S8 swaps the same pair.
     ''' </summary>
     Private Sub D7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -819,22 +768,18 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
     ''' <summary>
     ''' Swaps slots 6 and 7, the same pair as D7, then redraws and rechecks.
     ''' </summary>
     Private Sub S8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S8.Click
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -860,22 +805,18 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
     ''' <summary>
     ''' Swaps slots 7 and 8, then redraws and rechecks. S9 swaps the same pair.
     ''' </summary>
     Private Sub D8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -901,22 +842,18 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
     ''' <summary>
     ''' Swaps slots 7 and 8, the same pair as D8, then redraws and rechecks.
     ''' </summary>
     Private Sub S9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S9.Click
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -942,22 +879,18 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
     ''' <summary>
     ''' Swaps slots 8 and 9, the last pair, then redraws and rechecks. S10 swaps the same pair.
     ''' </summary>
     Private Sub D9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -983,22 +916,18 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
             End Select
         Next
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
     ''' <summary>
     ''' Swaps slots 8 and 9, the same pair as D9. NumList needs at least ten entries for index 9.
     ''' </summary>
     Private Sub S10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S10.Click
-        Dim increase As Boolean = True
-
         Dim A As Integer
         Dim temp As Integer
 
@@ -1024,7 +953,7 @@ Partial Public Class Form1
                     If (objShape.Pos + objShape.Taguer = 9) Then
                         cont += 1
                     End If
-                Case increase
+                Case True
                     If objShape.Pos = objShape.Taguer Then
                         cont += 1
                     End If
@@ -1033,8 +962,6 @@ Partial Public Class Form1
         ' Because the check follows every move, a finished row triggers MerlinResponse again if it
         ' is broken and rebuilt.
         If cont >= 10 Then MerlinResponse()
-        Exit Sub
-
     End Sub
 
 
