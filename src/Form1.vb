@@ -312,16 +312,16 @@ Partial Public Class Form1
             ' 1..10, and the colour is chosen by the value itself.
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             ' Descending needs position + value = 9 (slot 0 holds 9, slot 9 holds 0). Ascending
             ' needs position = value (slot 3 holds 3).
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -353,14 +353,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -391,14 +391,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -428,14 +428,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -465,14 +465,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -502,14 +502,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -540,14 +540,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -577,14 +577,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -614,14 +614,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -651,14 +651,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -688,14 +688,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -725,14 +725,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -762,14 +762,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -799,14 +799,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -836,14 +836,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -873,14 +873,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -910,14 +910,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select
@@ -947,14 +947,14 @@ Partial Public Class Form1
             objShape = New C_Shape
             objShape.daiShape(PicReg, A, NumList(A) + 1, Color.FromName(NomeColor(NumList(A))), Color.LightGray)
             objShape.Pos = A
-            objShape.Taguer = NumList(A)
+            objShape.Valore = NumList(A)
             Select Case crescente
                 Case False
-                    If (objShape.Pos + objShape.Taguer = 9) Then
+                    If (objShape.Pos + objShape.Valore = 9) Then
                         cont += 1
                     End If
                 Case True
-                    If objShape.Pos = objShape.Taguer Then
+                    If objShape.Pos = objShape.Valore Then
                         cont += 1
                     End If
             End Select

@@ -75,7 +75,7 @@ End Class
 Public Class C_Shape
 
     Public Pos As Integer
-    Public Taguer As Integer
+    Public Valore As Integer
     Private m_BrushSize As Rectangle
     Private myGraphics As Graphics
 
