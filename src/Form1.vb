@@ -27,7 +27,6 @@ Partial Public Class Form1
     ''' </summary>
     Private num As Integer
     Private agentController As AgentObjects.Agent
-    Private agentCharacter As AgentObjects.IAgentCtlCharacter
     Private Merlino As AgentObjects.IAgentCtlCharacter
     ''' <summary>
     ''' Net score for the balloon round: +1 per right pick, -1 per wrong pick, with no lower bound,
@@ -100,8 +99,7 @@ Partial Public Class Form1
         '/* Load a built-in character */
         agentController.Characters.Load("merlin", "merlin.acs")
         '/* Get a reference to the character */
-        agentCharacter = agentController.Characters.Item("merlin")
-        Merlino = agentCharacter
+        Merlino = agentController.Characters.Item("merlin")
 
         Agent2 = New AgentObjects.Agent
         Agent2.Connected = True
@@ -138,8 +136,7 @@ Partial Public Class Form1
         agentController.Characters.Load("merlin", "merlin.acs")
 
         '/* Get a reference to the character */
-        agentCharacter = agentController.Characters.Item("merlin")
-        Merlino = agentCharacter
+        Merlino = agentController.Characters.Item("merlin")
 
         ' Show must come before MerlinCenter, which reads Merlino's size. Agent queues the
         ' requests below, so they run in the order issued.
