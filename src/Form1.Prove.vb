@@ -381,12 +381,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub LeggiDati(ByVal quale As Integer)
-        Const path1 As String = ".\Liv_1\uguale.txt"
-        Const path2 As String = ".\Liv_1\maggiore.txt"
-        Const path3 As String = ".\Liv_1\minore.txt"
-        Dim Path As String = path1
-        Dim path_2 As String = path2
-        Dim path_3 As String = path3
+        Dim Path As String = ".\Liv_1\uguale.txt"
+        Dim path_2 As String = ".\Liv_1\maggiore.txt"
+        Dim path_3 As String = ".\Liv_1\minore.txt"
         Dim infile As System.IO.StreamReader
         Dim st() As String
         Dim qua, t As Integer
