@@ -390,7 +390,7 @@ Partial Public Class Form1
         Dim vv(9) As Boolean
         Dim inputLine As String
         Dim s As String = ""
-        Dim eof As String
+        Dim testo As String
         Dim op(3) As String
         ' Players aged 9 or more read their statements from Liv_2 instead of Liv_1. The paths are
         ' relative to the working directory.
@@ -450,22 +450,22 @@ Partial Public Class Form1
         ' chosen line must contain a "-".
         d = op(0).IndexOf("-")
         crit(0) = CBool(op(0).Substring(0, d))
-        eof = op(0).Substring(d + 1)
-        CheckBox1.Text = eof
+        testo = op(0).Substring(d + 1)
+        CheckBox1.Text = testo
         d = op(1).IndexOf("-")
         crit(1) = CBool(op(1).Substring(0, d))
-        eof = op(1).Substring(d + 1)
-        CheckBox2.Text = eof
+        testo = op(1).Substring(d + 1)
+        CheckBox2.Text = testo
 
         d = op(2).IndexOf("-")
         crit(2) = CBool(op(2).Substring(0, d))
-        eof = op(2).Substring(d + 1)
-        CheckBox3.Text = eof
+        testo = op(2).Substring(d + 1)
+        CheckBox3.Text = testo
 
         d = op(3).IndexOf("-")
         crit(3) = CBool(op(3).Substring(0, d))
-        eof = op(3).Substring(d + 1)
-        CheckBox4.Text = eof
+        testo = op(3).Substring(d + 1)
+        CheckBox4.Text = testo
 
     End Sub
 
@@ -501,9 +501,9 @@ Partial Public Class Form1
 
     Private Sub DaiPunteggio()
         Dim risp(3) As Boolean
-        Dim pic As Integer
-        For pic = 0 To 3
-            risp(pic) = False
+        Dim i As Integer
+        For i = 0 To 3
+            risp(i) = False
         Next
         ' A checkbox scores when its checked state matches crit, so leaving a false statement
         ' unchecked also counts. Four statements plus the relation button give the five points
