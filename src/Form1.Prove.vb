@@ -236,7 +236,7 @@ Partial Public Class Form1
                 cont = 0
             Case 1
                 Button3.Enabled = True
-                DaiNuovo()
+                DaiNuovoConfronto()
             Case 2
                 B1.Enabled = True
                 B2.Enabled = True
@@ -248,7 +248,7 @@ Partial Public Class Form1
                 B8.Enabled = True
                 B9.Enabled = True
                 B10.Enabled = True
-                DaiNuovoBis()
+                DaiNuovoPalloncino()
 
             Case 3
                 Button4.Enabled = True
@@ -261,12 +261,12 @@ Partial Public Class Form1
                 Button11.Enabled = True
                 Button12.Enabled = True
                 Button13.Enabled = True
-                DaiNuovoTer()
+                DaiNuovoInMezzo()
         End Select
     End Sub
 
 
-    Private Sub DaiNuovoTer()
+    Private Sub DaiNuovoInMezzo()
 
         Dim s, s1 As VertReg
         Dim g1, g2, g3 As Graphics
@@ -299,7 +299,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub DaiNuovoBis()
+    Private Sub DaiNuovoPalloncino()
         Dim s As VertReg
         Dim g As Graphics
 
@@ -311,8 +311,8 @@ Partial Public Class Form1
         g.Clear(Color.Silver)
         g.Dispose()
 
-        ' precedente is shared with DaiNuovoTer, so only an immediate repeat within the same draw
-        ' sequence is avoided.
+        ' precedente is shared with DaiNuovoInMezzo, so only an immediate repeat within the same
+        ' draw sequence is avoided.
         Do
             num = Rnd() * 9
         Loop Until num <> precedente
@@ -331,7 +331,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub DaiNuovo()
+    Private Sub DaiNuovoConfronto()
         Dim s1, s2 As VertReg
         Dim g1, g2 As Graphics
 
