@@ -136,8 +136,7 @@ Partial Public Class Form1
 
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim img_path As String = "./images/mucchio.png"
-        Dim img As New Bitmap(img_path)
+        Dim img As New Bitmap("./images/mucchio.png")
 
         'Creo una finestra dove disegnare
         Dim g As Graphics

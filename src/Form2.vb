@@ -15,14 +15,10 @@ Partial Public Class Form2
     Dim c As Integer
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim img_path As String = "./images/mucchio.png"
-        Dim img As New Bitmap(img_path)
+        Dim img As New Bitmap("./images/mucchio.png")
 
         'Creo una finestra dove disegnare
         Dim g As Graphics
-
-        Dim img2_path As String = "./images/mucchio.png"
-        Dim img2 As New Bitmap(img2_path)
 
         'altezza palloncino
         Dim spac As Integer = PicOro.Height \ 10
@@ -35,7 +31,6 @@ Partial Public Class Form2
         g.DrawImage(img, 1, spac * c)
         g.Dispose()
         img.Dispose()
-        img2.Dispose()
     End Sub
 
 
