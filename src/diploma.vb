@@ -100,9 +100,7 @@ Public Class diploma
 
     Private Sub Intro()
         PeedyRequest = Peedy.Show()
-        Dim x As Short = 450
-        Dim y As Short = 300
-        PeedyRequest = Peedy.MoveTo(x, y)
+        PeedyRequest = Peedy.MoveTo(450, 300)
         PeedyRequest = Peedy.Play("LookRight")
         PeedyRequest = Peedy.Play("LookLeft")
 
@@ -139,9 +137,6 @@ Public Class diploma
 
    
     Private Sub pdoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdoc.PrintPage
-        Dim DisegnaCornice As Boolean = True
-
-
         ' g is the form's surface, not the page. It only clears the form and measures text;
         ' the page is drawn through e.Graphics.
         Dim g As Graphics = Me.CreateGraphics()
@@ -150,8 +145,7 @@ Public Class diploma
 
         e.Graphics.DrawString("Diploma", New Font("Jokerman", 75, FontStyle.Italic), Brushes.LightSeaGreen, 300, 70)
 
-        ' Same as testing Maschio = True.
-        If Maschio = DisegnaCornice Then
+        If Maschio Then
             e.Graphics.DrawString("SI CERTIFICA CHE L'ALUNNO", New Font("Garamond", 22, FontStyle.Regular), Brushes.Blue, 320, 250)
         Else
             e.Graphics.DrawString("SI CERTIFICA CHE L'ALUNNA", New Font("Garamond", 22, FontStyle.Regular), Brushes.Blue, 320, 250)
@@ -174,13 +168,12 @@ Public Class diploma
             Dim Altezza As Integer = 20 * (I + 1)
             Dim X As Integer = 80 + 20 * I
             Dim Y As Integer = 280 - Altezza
-            Dim SolidBrush As New SolidBrush(Color.FromName(NomeColor(I)))
+            Dim B As New SolidBrush(Color.FromName(NomeColor(I)))
             Dim Rect As Rectangle = New Rectangle(X, Y, Larghezza, Altezza)
-            Dim B As Brush = SolidBrush
             ' Riempie ed evidenzia il contorno del rettangolo.
             e.Graphics.FillRectangle(B, Rect)
             e.Graphics.DrawRectangle(P, Rect)
-            SolidBrush.Dispose()
+            B.Dispose()
         Next
         P.Dispose()
         '' '' '' '' ''utilizzo una tecnica particolare ad incresparla: v. costrutto For...Next
@@ -237,11 +230,9 @@ Public Class diploma
     End Sub
 
     Private Sub diploma_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim DisegnaCornice As Boolean = True
-
         DaiPalloncino()
 
-        If Maschio = DisegnaCornice Then
+        If Maschio Then
             Label2.Text = ("SI CERTIFICA CHE L'ALUNNO")
         Else
             Label2.Text = "SI CERTIFICA CHE L'ALUNNA"
