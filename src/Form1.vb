@@ -108,7 +108,7 @@ Partial Public Class Form1
 
         With Merlino
             ' &H410 is the Italian locale ID, matching the Italian lines the characters speak.
-            .LanguageID = CShort(&H410)
+            .LanguageID = &H410
             .Balloon.FontName = "Arial"
             .Balloon.FontSize = 10
             .Show()

@@ -71,15 +71,14 @@ Public Class diploma
         Peedy = Agent2.Characters.Character(Personaggio2)
         'continua DefineObject
         With Merlino
-            ' LanguageID is a Short, hence the S suffix.
-            .LanguageID = &H410S
+            .LanguageID = &H410
             .Balloon.FontName = "Arial"
             .Balloon.FontSize = 10
         End With
 
         'definisco Peedy
         With Peedy
-            .LanguageID = &H410S
+            .LanguageID = &H410
             .Balloon.FontName = "Arial"
             .Balloon.FontSize = 10
         End With
@@ -213,8 +212,8 @@ Public Class diploma
         End If
         Dim StringSize As SizeF = g.MeasureString(NomeStringa, NomeFont)
         ' Centres the name in the printable area, then moves it 50 units down.
-        Dim StringX As Single = CType((PrintWidth - StringSize.Width) / 2, Single)
-        Dim StringY As Single = CType((PrintHeight - StringSize.Height) / 2, Single) + 50
+        Dim StringX As Single = (PrintWidth - StringSize.Width) / 2
+        Dim StringY As Single = (PrintHeight - StringSize.Height) / 2 + 50
 
         ' Six red copies from 5 down to 0 pixels left and down, with the aqua copy drawn last
         ' on top, give a raised shadow. Drawing aqua first would hide it.
@@ -337,8 +336,8 @@ Public Class diploma
 
         ' Uses the outer form size, borders included. The text is drawn directly on the form,
         ' so a repaint erases it.
-        StringX = CType((Me.Width - StringSize.Width) / 2, Single)
-        StringY = CType((Me.Height - StringSize.Height) / 2, Single)
+        StringX = (Me.Width - StringSize.Width) / 2
+        StringY = (Me.Height - StringSize.Height) / 2
         For i = 5 To 0 Step -1
             g.DrawString(NomeStringa, NomeFont, Colore1, StringX - i, StringY + i)
         Next i
