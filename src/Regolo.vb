@@ -2,7 +2,6 @@ Imports System.Drawing.Drawing2D
 
 Public Class Regolo
 
-    Private m_Brush As Brush
     Private m_Pen As New Pen(Color.Black)
     Private m_BrushSize As Rectangle
     Private myGraphics As Graphics
@@ -28,10 +27,9 @@ Public Class Regolo
         b = New SolidBrush(color1)
 
         m_BrushSize = New Rectangle(mx, my, larghe, altezza)
-        m_Brush = b
         myGraphics = MyCanv.CreateGraphics
 
-        myGraphics.FillRectangle(m_Brush, m_BrushSize)
+        myGraphics.FillRectangle(b, m_BrushSize)
         myGraphics.DrawRectangle(m_Pen, m_BrushSize)
 
         myGraphics.Dispose()
@@ -45,7 +43,6 @@ End Class
 
 Public Class VertReg
 
-    Private m_Brush As Brush
     Private m_BrushSize As Rectangle
     Private myGraphics As Graphics
 
@@ -60,10 +57,9 @@ Public Class VertReg
 
         m_BrushSize = New Rectangle(mx, my, larghe, altezza1)
         Dim Myhatch As LinearGradientBrush = New LinearGradientBrush(m_BrushSize, color1, color2, LinearGradientMode.BackwardDiagonal)
-        m_Brush = Myhatch
         myGraphics = MyCanv.CreateGraphics
 
-        myGraphics.FillRectangle(m_Brush, m_BrushSize)
+        myGraphics.FillRectangle(Myhatch, m_BrushSize)
         myGraphics.Dispose()
         Myhatch.Dispose()
 
