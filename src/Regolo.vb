@@ -3,7 +3,7 @@ Imports System.Drawing.Drawing2D
 Public Class Regolo
 
     Private m_Pen As New Pen(Color.Black)
-    Private m_BrushSize As Rectangle
+    Private m_Rect As Rectangle
     Private myGraphics As Graphics
 
 
@@ -26,11 +26,11 @@ Public Class Regolo
         'ottengo un brush
         b = New SolidBrush(color1)
 
-        m_BrushSize = New Rectangle(mx, my, larghe, altezza)
+        m_Rect = New Rectangle(mx, my, larghe, altezza)
         myGraphics = MyCanv.CreateGraphics
 
-        myGraphics.FillRectangle(b, m_BrushSize)
-        myGraphics.DrawRectangle(m_Pen, m_BrushSize)
+        myGraphics.FillRectangle(b, m_Rect)
+        myGraphics.DrawRectangle(m_Pen, m_Rect)
 
         myGraphics.Dispose()
         b.Dispose()
@@ -43,7 +43,7 @@ End Class
 
 Public Class VertReg
 
-    Private m_BrushSize As Rectangle
+    Private m_Rect As Rectangle
     Private myGraphics As Graphics
 
     Sub daiShape(ByVal MyCanv As System.Windows.Forms.PictureBox, ByVal altezza As Integer, ByVal color1 As Color, ByVal color2 As Color)
@@ -55,13 +55,13 @@ Public Class VertReg
         mx = 0
         my = MyCanv.Height - altezza1
 
-        m_BrushSize = New Rectangle(mx, my, larghe, altezza1)
-        Dim Myhatch As LinearGradientBrush = New LinearGradientBrush(m_BrushSize, color1, color2, LinearGradientMode.BackwardDiagonal)
+        m_Rect = New Rectangle(mx, my, larghe, altezza1)
+        Dim MyGradient As LinearGradientBrush = New LinearGradientBrush(m_Rect, color1, color2, LinearGradientMode.BackwardDiagonal)
         myGraphics = MyCanv.CreateGraphics
 
-        myGraphics.FillRectangle(Myhatch, m_BrushSize)
+        myGraphics.FillRectangle(MyGradient, m_Rect)
         myGraphics.Dispose()
-        Myhatch.Dispose()
+        MyGradient.Dispose()
 
 
     End Sub
@@ -72,7 +72,7 @@ Public Class C_Shape
 
     Public Pos As Integer
     Public Valore As Integer
-    Private m_BrushSize As Rectangle
+    Private m_Rect As Rectangle
     Private myGraphics As Graphics
 
     Sub daiShape(ByVal MyCanv As System.Windows.Forms.PictureBox, ByVal s_pos As Integer, ByVal s_tag As Integer, ByVal color1 As Color, ByVal color2 As Color)
@@ -80,12 +80,12 @@ Public Class C_Shape
         ' Rod s_pos of ten, s_tag tenths of the canvas high, standing on the bottom edge.
         larghe = MyCanv.Width / 10
         altezza = MyCanv.Height / 10 * s_tag
-        m_BrushSize = New Rectangle(MyCanv.Width / 10 * s_pos, MyCanv.Height - altezza, larghe, altezza)
+        m_Rect = New Rectangle(MyCanv.Width / 10 * s_pos, MyCanv.Height - altezza, larghe, altezza)
         myGraphics = MyCanv.CreateGraphics
 
         Using b As New SolidBrush(color1), p As New Pen(color2)
-            myGraphics.FillRectangle(b, m_BrushSize)
-            myGraphics.DrawRectangle(p, m_BrushSize)
+            myGraphics.FillRectangle(b, m_Rect)
+            myGraphics.DrawRectangle(p, m_Rect)
         End Using
         myGraphics.Dispose()
     End Sub
