@@ -108,7 +108,7 @@ Public Class diploma
         PeedyRequest = Peedy.Speak("Toh, il vecchio Mago mi lascia campo libero ...")
         PeedyRequest = Peedy.Play("Announce")
         ' \emp\ is an Agent speech tag that stresses the next word.
-        PeedyRequest = Peedy.Speak("\emp\con vero piacere comunico che " & Nome & "")
+        PeedyRequest = Peedy.Speak("\emp\con vero piacere comunico che " & Nome)
 
         'aspetto che parli Peedy
         Merlino.Wait(PeedyRequest)
@@ -118,7 +118,7 @@ Public Class diploma
         MerlinRequest = Merlino.Play("Sad")
         MerlinRequest = Merlino.Speak("   ho fatto giusto in tempo")
         MerlinRequest = Merlino.Play("Announce")
-        MerlinRequest = Merlino.Speak("Anche questo documento andrà ad arricchire il Portfolio di " & Nome & " " & Cognome & "")
+        MerlinRequest = Merlino.Speak("Anche questo documento andrà ad arricchire il Portfolio di " & Nome & " " & Cognome)
 
         'questo commento serve solo per fare capire quando finisce Parla di RegCognome...
         Peedy.Wait(MerlinRequest)
